@@ -21,6 +21,9 @@ Public Class frmMain
 
 
     Private Sub ClearHistoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearHistoryToolStripMenuItem.Click
+        ' Under Mono, clearing while text is selected throws inside the text box, so the
+        ' selection is collapsed first.
+        Me.rtxtHistory.Select(0, 0)
         Me.rtxtHistory.Clear()
     End Sub
 

@@ -17,29 +17,21 @@ Public Class RollTests
     End Sub
 
     <Theory>
-    <InlineData("50", 20, "An Excellent Success!!! MOS was 30.")>
-    <InlineData("50", 11, "A CRITICAL Excellent Success!!! MOS was 39.")>
-    <InlineData("50", 80, "A Severe Failure. MOF was 30.")>
-    <InlineData("50", 55, "A CRITICAL Failure. MOF was 5.")>
-    <InlineData("100", 99, "A CRITICAL Failure. MOF was -1.")>
-    Public Sub NormalRules(ByVal target As String, ByVal roll As Integer, ByVal report As String)
-        Dim f As frmMain = ShownMain()
-        f.txtTarget1.Text = target
-        Replay(f, roll)
-        Assert.Equal("Char1 rolled a " & roll & ". " & report, LastEntry(f))
-        f.Close()
-    End Sub
-
-    <Theory>
-    <InlineData("rdoSimple", 30, "A Strong Success!!! MOS was 20.")>
-    <InlineData("rdoSimple", 70, "A Weak Success. MOF was 20.")>
-    <InlineData("rdoMargin", 30, "A Full Success!!! MOS was 20 with a minimum MOS of 20.")>
-    <InlineData("rdoMargin", 31, "A Partial Success!!! MOS was 19 with a minimum MOS of 20.")>
-    <InlineData("rdoTask", 15, "An Excellent Success!!! MOS was 35. Task will take 0.7 Hour(s).")>
-    <InlineData("rdoTask", 75, "A Failure. MOF was 25. Task will be recognized as failure after 0.2 Hour(s).")>
-    Public Sub TestTypeReports(ByVal radio As String, ByVal roll As Integer, ByVal report As String)
+    <InlineData("rdoNormal", "50", 20, "An Excellent Success!!! MOS was 30.")>
+    <InlineData("rdoNormal", "50", 11, "A CRITICAL Excellent Success!!! MOS was 39.")>
+    <InlineData("rdoNormal", "50", 80, "A Severe Failure. MOF was 30.")>
+    <InlineData("rdoNormal", "50", 55, "A CRITICAL Failure. MOF was 5.")>
+    <InlineData("rdoNormal", "100", 99, "A CRITICAL Failure. MOF was -1.")>
+    <InlineData("rdoSimple", "50", 30, "A Strong Success!!! MOS was 20.")>
+    <InlineData("rdoSimple", "50", 70, "A Weak Success. MOF was 20.")>
+    <InlineData("rdoMargin", "50", 30, "A Full Success!!! MOS was 20 with a minimum MOS of 20.")>
+    <InlineData("rdoMargin", "50", 31, "A Partial Success!!! MOS was 19 with a minimum MOS of 20.")>
+    <InlineData("rdoTask", "50", 15, "An Excellent Success!!! MOS was 35. Task will take 0.7 Hour(s).")>
+    <InlineData("rdoTask", "50", 75, "A Failure. MOF was 25. Task will be recognized as failure after 0.2 Hour(s).")>
+    Public Sub ReportsOfKnownRolls(ByVal radio As String, ByVal target As String, ByVal roll As Integer, ByVal report As String)
         Dim f As frmMain = ShownMain()
         CType(f.Controls.Find(radio, True)(0), RadioButton).Checked = True
+        f.txtTarget1.Text = target
         f.txtMOS.Text = "20"
         f.cmbxTimeframe.Text = "Hour(s)"
         Replay(f, roll)

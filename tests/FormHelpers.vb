@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Text.RegularExpressions
-
 ''' <summary>
 ''' Drives frmMain as a person would: the form is shown, its buttons and menu items are clicked
 ''' and its history is read back.

@@ -162,12 +162,13 @@ Public Class frmMain
                 'Get a base timefrome number and units to test, kick errior if empty
                 Dim tframe As Double, tunits As String
 
-                If txtTimeframe.Text = "" Then
+                ' The box takes only digits and a point, so the point is read as the decimal mark
+                ' whatever the locale.
+                If Not Double.TryParse(txtTimeframe.Text, NumberStyles.Float, CultureInfo.InvariantCulture, tframe) Then
                     MsgBox("You need to enter a numerical timeframe in the Task Base Timeframe textbox.", MsgBoxStyle.Critical, "No Time Frame")
                     txtTimeframe.Focus()
                     Exit Sub
                 Else
-                    tframe = Double.Parse(txtTimeframe.Text)
                     ' The leading space separates the number from the units in the report. A blank
                     ' combo box falls back to a generic unit.
                     tunits = " " & cmbxTimeframe.Text
@@ -261,18 +262,14 @@ Public Class frmMain
 
             'Do a Damage diceroll
             'Get the necessary values
-            If txtDamageDice.Text = "" Or _
-                txtDamageBonus.Text = "" Or _
-                txtAP.Text = "" Or _
-                txtArmor.Text = "" Then
+            Dim diceNum As Integer, diceBonus As Integer, AP As Integer, Armor As Integer, baseDamage As Integer, damage As Integer
+            If Not Integer.TryParse(txtDamageDice.Text, diceNum) Or _
+                Not Integer.TryParse(txtDamageBonus.Text, diceBonus) Or _
+                Not Integer.TryParse(txtAP.Text, AP) Or _
+                Not Integer.TryParse(txtArmor.Text, Armor) Then
                 MsgBox("You need to enter a value for each of the damage parameters to roll damage.", MsgBoxStyle.Critical, "Missing Damage Parameters")
                 Exit Sub
             End If
-
-            Dim diceNum As Integer, diceBonus As Integer, AP As Integer, Armor As Integer, baseDamage As Integer, damage As Integer
-            diceNum = Integer.Parse(txtDamageDice.Text)
-            AP = Integer.Parse(txtAP.Text)
-            Armor = Integer.Parse(txtArmor.Text)
 
             Dim ValArmor As Integer
             ' AP is added to the armour and the sum is not allowed below 0. For example, armour 8
@@ -281,8 +278,6 @@ Public Class frmMain
             If ValArmor < 0 Then
                 ValArmor = 0
             End If
-
-            diceBonus = Integer.Parse(txtDamageBonus.Text)
 
             baseDamage = diceBonus
 

@@ -49,6 +49,22 @@ Public Class RollTests
     End Sub
 
     <Fact>
+    Public Sub TaskTimeframeReadsItsPointInAnyLocale()
+        Dim before As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim f As frmMain = ShownMain()
+            f.rdoTask.Checked = True
+            f.txtTimeframe.Text = "1.5"
+            Replay(f, 45)
+            Assert.EndsWith("Task will take 1,5 Minute(s).", LastEntry(f))
+            f.Close()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = before
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OpposedReportsBothAndWinner()
         Dim f As frmMain = ShownMain()
         f.rdoOpposed.Checked = True

@@ -86,15 +86,17 @@ Public Class WindowTests
     End Sub
 
     <Theory>
-    <InlineData("rdoNormal", "txtTarget1", "No Target Number")>
-    <InlineData("rdoOpposed", "txtTarget2", "No Target Number")>
-    <InlineData("rdoMargin", "txtMOS", "No MOS Minimum Number")>
-    <InlineData("rdoTask", "txtTimeframe", "No Time Frame")>
-    <InlineData("rdoDamage", "txtDamageDice", "Missing Damage Parameters")>
-    Public Sub EmptyFieldStopsTheRoll(ByVal radio As String, ByVal box As String, ByVal title As String)
+    <InlineData("rdoNormal", "txtTarget1", "", "No Target Number")>
+    <InlineData("rdoOpposed", "txtTarget2", "", "No Target Number")>
+    <InlineData("rdoMargin", "txtMOS", "", "No MOS Minimum Number")>
+    <InlineData("rdoTask", "txtTimeframe", "", "No Time Frame")>
+    <InlineData("rdoTask", "txtTimeframe", "1.2.3", "No Time Frame")>
+    <InlineData("rdoDamage", "txtDamageDice", "", "Missing Damage Parameters")>
+    <InlineData("rdoDamage", "txtAP", "5-", "Missing Damage Parameters")>
+    Public Sub EmptyOrBadFieldStopsTheRoll(ByVal radio As String, ByVal box As String, ByVal text As String, ByVal title As String)
         Dim f As frmMain = ShownMain()
         CType(f.Controls.Find(radio, True)(0), RadioButton).Checked = True
-        f.Controls.Find(box, True)(0).Text = ""
+        f.Controls.Find(box, True)(0).Text = text
         Dim message As Form = AnswerModal(Sub() f.btnRoll.PerformClick(), Sub(d) d.Close())
         Assert.Equal(title, message.Text)
         Assert.Equal("", f.rtxtHistory.Text)

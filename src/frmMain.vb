@@ -125,9 +125,9 @@ Public Class frmMain
             Dim baseTN As Integer, result As Integer, baseSucc As Boolean, critical As Boolean, MOS As Integer, excellent As Boolean, MOF As Integer, severe As Boolean
 
             Me.DoBaseRoll(txtTarget1, ResLeft1, ResRight1, _lastResultLeft1, _lastresultRight1, baseTN, result, baseSucc, critical, MOS, excellent, MOF, severe)
-            ' This repeats DoBaseRoll's empty test. That sub has already shown the message, and
-            ' nothing valid is available to report.
-            If txtTarget1.Text = "" Then
+            ' This repeats DoBaseRoll's test of the target. That sub has already shown the message,
+            ' and nothing valid is available to report.
+            If Not Integer.TryParse(txtTarget1.Text, baseTN) Then
                 Exit Sub
             End If
 
@@ -141,12 +141,11 @@ Public Class frmMain
 
                 'Get a MOS minimum to test, kick error if left empty
                 Dim MOSmin As Integer, succMOS As Boolean
-                If txtMOS.Text = "" Then
+                If Not Integer.TryParse(txtMOS.Text, MOSmin) Then
                     MsgBox("You need to enter a Margin of Succes value of at least 0 in the MOS Minimum box in order to roll.", MsgBoxStyle.Critical, "No MOS Minimum Number")
                     Me.txtMOS.Focus()
                     Exit Sub
                 Else
-                    MOSmin = Integer.Parse(txtMOS.Text)
                     ' This compares the raw roll with the target lowered by the minimum, without
                     ' the 00 or 99 overrides. For example, a target of 60 and a minimum of 20 need
                     ' a roll of 40 or less. The result is only shown on a success, as Full or
@@ -205,7 +204,7 @@ Public Class frmMain
                 Dim baseTN2 As Integer, result2 As Integer, baseSucc2 As Boolean, critical2 As Boolean, MOS2 As Integer, excellent2 As Boolean, MOF2 As Integer, severe2 As Boolean
 
                 Me.DoBaseRoll(txtTarget2, ResLeft2, ResRight2, _lastResultLeft2, _lastresultRight2, baseTN2, result2, baseSucc2, critical2, MOS2, excellent2, MOF2, severe2)
-                If txtTarget2.Text = "" Then
+                If Not Integer.TryParse(txtTarget2.Text, baseTN2) Then
                     Exit Sub
                 End If
 
@@ -307,14 +306,13 @@ Public Class frmMain
                            ByRef MOF As Integer, ByRef severe As Boolean)
 
         'Set baseTN number or error if empty
-        If InputTarget.Text = "" Then
+        If Not Integer.TryParse(InputTarget.Text, baseTN) Then
             MsgBox("You need to enter a target number value in the Target # box in order to roll.", MsgBoxStyle.Critical, "No Target Number")
             InputTarget.Focus()
-            ' On an empty target every ByRef output is left untouched, including the stored last
-            ' digits. The caller has to test the text again to know that no roll happened.
+            ' On an empty or non-numeric target every other ByRef output is left untouched,
+            ' including the stored last digits. The caller has to test the text again to know that
+            ' no roll happened.
             Exit Sub
-        Else
-            baseTN = Integer.Parse(InputTarget.Text)
         End If
 
         'Make rolls, set irregularities and success

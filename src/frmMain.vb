@@ -374,7 +374,7 @@ Public Class frmMain
         With rtxtHistory
             .SelectionColor = .ForeColor
             .SelectionFont = .Font
-            .AppendText(Chr(13) & Chr(10) & Chr(13) & Chr(10) & "--------------------------------------------------------------" & Chr(13) & Chr(10))
+            .AppendText(vbCrLf & vbCrLf & "--------------------------------------------------------------" & vbCrLf)
 
             .AppendText("Char1 rolled a ")
             .SelectionFont = New Font(.Font.FontFamily, .Font.Size + 2, FontStyle.Bold)
@@ -438,7 +438,7 @@ Public Class frmMain
         With rtxtHistory
             .SelectionColor = .ForeColor
             .SelectionFont = .Font
-            .AppendText(Chr(13) & Chr(10) & Chr(13) & Chr(10) & "--------------------------------------------------------------" & Chr(13) & Chr(10))
+            .AppendText(vbCrLf & vbCrLf & "--------------------------------------------------------------" & vbCrLf)
 
             .AppendText("Char1 rolled a ")
             .SelectionFont = New Font(.Font.FontFamily, .Font.Size + 2, FontStyle.Bold)
@@ -497,7 +497,7 @@ Public Class frmMain
         With rtxtHistory
             .SelectionColor = .ForeColor
             .SelectionFont = .Font
-            .AppendText(Chr(13) & Chr(10) & Chr(13) & Chr(10) & "--------------------------------------------------------------" & Chr(13) & Chr(10))
+            .AppendText(vbCrLf & vbCrLf & "--------------------------------------------------------------" & vbCrLf)
 
             .AppendText("Char1 rolled a ")
             .SelectionFont = New Font(.Font.FontFamily, .Font.Size + 2, FontStyle.Bold)
@@ -572,7 +572,7 @@ Public Class frmMain
         With rtxtHistory
             .SelectionColor = .ForeColor
             .SelectionFont = .Font
-            .AppendText(Chr(13) & Chr(10) & Chr(13) & Chr(10) & "--------------------------------------------------------------" & Chr(13) & Chr(10))
+            .AppendText(vbCrLf & vbCrLf & "--------------------------------------------------------------" & vbCrLf)
 
             .AppendText("Char1 rolled a ")
             .SelectionFont = New Font(.Font.FontFamily, .Font.Size + 2, FontStyle.Bold)
@@ -655,10 +655,10 @@ Public Class frmMain
             .SelectionFont = .Font
             ' No line break follows the divider, because each char's line and the outcome line
             ' begin with their own.
-            .AppendText(Chr(13) & Chr(10) & Chr(13) & Chr(10) & "--------------------------------------------------------------")
+            .AppendText(vbCrLf & vbCrLf & "--------------------------------------------------------------")
 
             'First report for char 1
-            .AppendText(Chr(13) & Chr(10) & "Char1 rolled a ")
+            .AppendText(vbCrLf & "Char1 rolled a ")
             .SelectionFont = New Font(.Font.FontFamily, .Font.Size + 2, FontStyle.Bold)
             .AppendText(result1.ToString)
             .SelectionFont = .Font
@@ -711,7 +711,7 @@ Public Class frmMain
             .ScrollToCaret()
 
             'Second report for char 2
-            .AppendText(Chr(13) & Chr(10) & "Char2 rolled a ")
+            .AppendText(vbCrLf & "Char2 rolled a ")
             .SelectionFont = New Font(.Font.FontFamily, .Font.Size + 2, FontStyle.Bold)
             .AppendText(result2.ToString)
             .SelectionFont = .Font
@@ -764,7 +764,7 @@ Public Class frmMain
             .ScrollToCaret()
 
             'Report overall win status
-            .AppendText(Chr(13) & Chr(10) & "Results in: ")
+            .AppendText(vbCrLf & "Results in: ")
             .SelectionFont = New Font(.Font.FontFamily, .Font.Size + 2, FontStyle.Bold)
             If (char1Wins) Then
                 .AppendText("Char1 wins!!!")
@@ -787,7 +787,7 @@ Public Class frmMain
         With rtxtHistory
             .SelectionColor = .ForeColor
             .SelectionFont = .Font
-            .AppendText(Chr(13) & Chr(10) & Chr(13) & Chr(10) & "--------------------------------------------------------------" & Chr(13) & Chr(10))
+            .AppendText(vbCrLf & vbCrLf & "--------------------------------------------------------------" & vbCrLf)
 
             .AppendText("Rolling ")
             .SelectionFont = New Font(.Font.FontFamily, .Font.Size + 1, FontStyle.Bold)

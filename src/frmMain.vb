@@ -47,14 +47,14 @@ Public Class frmMain
     Private Sub txtNegative_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDamageBonus.KeyPress, txtAP.KeyPress
         ' Minus is accepted at any position, since each key is checked on its own. It is here so
         ' that AP and the bonus can be negative.
-        If Not (e.KeyChar = Char.Parse("-") Or Char.IsNumber(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
+        If Not (e.KeyChar = "-"c Or Char.IsNumber(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub
 
     'Restricts text boxes to be numbers and decimal points only
     Private Sub txtDecimal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTimeframe.KeyPress
-        If Not (e.KeyChar = Char.Parse(".") Or Char.IsNumber(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
+        If Not (e.KeyChar = "."c Or Char.IsNumber(e.KeyChar) Or Char.IsControl(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub

@@ -5,7 +5,7 @@ Public Class frmMain
     ''' start at 0, so a swap before any roll tests 00. The Char2 pair changes only when an opposed
     ''' roll is made.
     ''' </summary>
-    Private _lastResultLeft1, _lastresultRight1, _lastResultLeft2, _lastresultRight2 As Integer
+    Private _lastResultLeft1, _lastResultRight1, _lastResultLeft2, _lastResultRight2 As Integer
 
     ''' <summary>
     ''' One Random is kept for the form's life. New instances made in quick succession from the
@@ -94,17 +94,17 @@ Public Class frmMain
         ' Swaps Char1's digits and replays Char2's as they were. For example, 73 becomes 37, and
         ' pressing again turns it back into 73. The current mode and targets are read afresh, not
         ' those of the earlier roll.
-        Me.DoRolls(_lastresultRight1, _lastResultLeft1, _lastResultLeft2, _lastresultRight2)
+        Me.DoRolls(_lastResultRight1, _lastResultLeft1, _lastResultLeft2, _lastResultRight2)
     End Sub
 
     Private Sub btnMox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMox2.Click
         ' Char1 is replayed unchanged and re-reported along with Char2's swapped digits.
-        Me.DoRolls(_lastResultLeft1, _lastresultRight1, _lastresultRight2, _lastResultLeft2)
+        Me.DoRolls(_lastResultLeft1, _lastResultRight1, _lastResultRight2, _lastResultLeft2)
     End Sub
 
     Private Sub btnMoxBoth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoxBoth.Click
         ' Swaps the digits for both chars.
-        Me.DoRolls(_lastresultRight1, _lastResultLeft1, _lastresultRight2, _lastResultLeft2)
+        Me.DoRolls(_lastResultRight1, _lastResultLeft1, _lastResultRight2, _lastResultLeft2)
     End Sub
 
 #End Region
@@ -124,7 +124,7 @@ Public Class frmMain
             'Variable inits
             Dim baseTN As Integer, result As Integer, baseSucc As Boolean, critical As Boolean, MOS As Integer, excellent As Boolean, MOF As Integer, severe As Boolean
 
-            Me.DoBaseRoll(txtTarget1, ResLeft1, ResRight1, _lastResultLeft1, _lastresultRight1, baseTN, result, baseSucc, critical, MOS, excellent, MOF, severe)
+            Me.DoBaseRoll(txtTarget1, ResLeft1, ResRight1, _lastResultLeft1, _lastResultRight1, baseTN, result, baseSucc, critical, MOS, excellent, MOF, severe)
             ' This repeats DoBaseRoll's test of the target. That sub has already shown the message,
             ' and nothing valid is available to report.
             If Not Integer.TryParse(txtTarget1.Text, baseTN) Then
@@ -203,7 +203,7 @@ Public Class frmMain
                 'Variable inits
                 Dim baseTN2 As Integer, result2 As Integer, baseSucc2 As Boolean, critical2 As Boolean, MOS2 As Integer, excellent2 As Boolean, MOF2 As Integer, severe2 As Boolean
 
-                Me.DoBaseRoll(txtTarget2, ResLeft2, ResRight2, _lastResultLeft2, _lastresultRight2, baseTN2, result2, baseSucc2, critical2, MOS2, excellent2, MOF2, severe2)
+                Me.DoBaseRoll(txtTarget2, ResLeft2, ResRight2, _lastResultLeft2, _lastResultRight2, baseTN2, result2, baseSucc2, critical2, MOS2, excellent2, MOF2, severe2)
                 If Not Integer.TryParse(txtTarget2.Text, baseTN2) Then
                     Exit Sub
                 End If

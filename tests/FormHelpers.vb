@@ -28,9 +28,9 @@ Public Module FormHelpers
     ''' </summary>
     Public Sub Replay(ByVal f As frmMain, ByVal roll1 As Integer, Optional ByVal roll2 As Integer = 0)
         SetField(f, "_lastResultLeft1", roll1 Mod 10)
-        SetField(f, "_lastresultRight1", roll1 \ 10)
+        SetField(f, "_lastResultRight1", roll1 \ 10)
         SetField(f, "_lastResultLeft2", roll2 \ 10)
-        SetField(f, "_lastresultRight2", roll2 Mod 10)
+        SetField(f, "_lastResultRight2", roll2 Mod 10)
         f.btnMox1.PerformClick()
     End Sub
 
